@@ -36,6 +36,7 @@ Partial Class Form1
         Me.KonecToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NastaveníToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VáhyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SeznamVahToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripSeparator()
         Me.AktivaceToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel1 = New System.Windows.Forms.Panel()
@@ -117,7 +118,7 @@ Partial Class Form1
         '
         'NastaveníToolStripMenuItem
         '
-        Me.NastaveníToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VáhyToolStripMenuItem, Me.ToolStripMenuItem3, Me.AktivaceToolStripMenuItem})
+        Me.NastaveníToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VáhyToolStripMenuItem, Me.SeznamVahToolStripMenuItem, Me.ToolStripMenuItem3, Me.AktivaceToolStripMenuItem})
         Me.NastaveníToolStripMenuItem.Name = "NastaveníToolStripMenuItem"
         Me.NastaveníToolStripMenuItem.Size = New System.Drawing.Size(67, 20)
         Me.NastaveníToolStripMenuItem.Text = "Nastavení"
@@ -127,6 +128,12 @@ Partial Class Form1
         Me.VáhyToolStripMenuItem.Name = "VáhyToolStripMenuItem"
         Me.VáhyToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.VáhyToolStripMenuItem.Text = "Aplikace"
+        '
+        'SeznamVahToolStripMenuItem
+        '
+        Me.SeznamVahToolStripMenuItem.Name = "SeznamVahToolStripMenuItem"
+        Me.SeznamVahToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.SeznamVahToolStripMenuItem.Text = "Váhy"
         '
         'ToolStripMenuItem3
         '
@@ -184,6 +191,7 @@ Partial Class Form1
     Friend WithEvents KonecToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NastaveníToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VáhyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeznamVahToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents AktivaceToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

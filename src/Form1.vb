@@ -144,6 +144,11 @@ Public Class Form1
 
     End Sub
 
+    Private Sub SeznamVahToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeznamVahToolStripMenuItem.Click
+        Dim vahyForm As New Vahy
+        vahyForm.ShowDialog()
+    End Sub
+
     Private Sub OAplikaciToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OAplikaciToolStripMenuItem.Click
         Dim AB As New AboutBox1
         AB.ShowDialog()

@@ -1,7 +1,7 @@
 Imports System.Security.Cryptography
 Imports System.IO
 
-Class crypto256
+Class Simplecrypto
 
     Private sKy As String = "YOUR-32-CHARACTER-ENCRYPTION-KEY"
     Private sIV As String = GetKeyFile()
@@ -37,7 +37,7 @@ Class crypto256
     '
     ' MODUL PRO APPLIKOVANI LICENCI ------------------
     '
-    Private Function EncrytpLic(ByVal retezec As String) As Boolean
+    Public Function EncrytpLic(ByVal retezec As String) As Boolean
         ' sifruje a vrati sifrovanou hodnotu
         Dim sifro As String
         Dim fso As String = Application.StartupPath + "\licence.cry"
