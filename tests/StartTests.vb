@@ -62,10 +62,10 @@ Public Class StartTests
         Using d As New Dialogs()
             Dim f As New Form1
             f.Show()
-            d.Then(Reply("No"))
+            d.Answer("No")
             f.KonecToolStripMenuItem.PerformClick()
             Assert.False(f.IsDisposed)
-            d.Then(Reply("Yes"))
+            d.Answer("Yes")
             f.KonecToolStripMenuItem.PerformClick()
             Assert.True(f.IsDisposed)
             Assert.Equal("Opravdu ukončit aplikaci ?", d.Messages.Last())

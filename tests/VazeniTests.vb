@@ -1,27 +1,55 @@
-Imports System.IO
+Imports ScaleDORLEVIA
 
 Public Class VazeniTests
 
-    Private Shared Sub Indicator(ByVal reading As String)
-        File.WriteAllText("indicator.txt", reading & vbLf)
+    <Fact>
+    Public Sub ReadingIsShownAndUlozitStoresIt()
+        FirstStart()
+        Using d As New Dialogs()
+            Weigh("ST 12.5", Sub(v)
+                                 Assert.Equal("12.5 kg", v.lblVaha.Text)
+                                 Assert.Equal("Stabilní", v.lblStav.Text)
+                             End Sub)
+            Assert.Empty(d.Messages)
+        End Using
+        Assert.Equal("COM3: 12.5|12.5|", Query("select vahy, hmotnost, pozn from vazeni"))
     End Sub
 
     <Fact>
-    Public Sub ReadingIsShownAndSaveStoresIt()
+    Public Sub OnlyStableRefusesAnUnstableReading()
         FirstStart()
-        Indicator("ST 12.5")
+        Konfigurace.setKonf("OnlyStable", "A")
         Using d As New Dialogs()
-            Dim v As New ScaleDORLEVIA.vazeni(3)
-            Dim f As New Form
-            f.Controls.Add(v)
-            f.Show()
-            Assert.True(WaitFor(Function() v.lblVaha.Text.StartsWith("12")), v.lblVaha.Text & " " & v.lblStav.Text)
-            Assert.Equal("Stabilní", v.lblStav.Text)
-            v.Button1.PerformClick()
-            f.Close()
-            Assert.Empty(d.Messages)
+            Weigh("US 7", Sub(v) Assert.Equal("Nestabilní", v.lblStav.Text))
+            Assert.Equal({"Hmotnost není stabilní, vážení nebylo uloženo."}, d.Messages)
         End Using
-        Assert.Equal("COM3: 12.5|12.5", Query("select vahy, hmotnost from vazeni"))
+        Assert.Equal("0", Query("select count(*) from vazeni"))
+    End Sub
+
+    <Fact>
+    Public Sub AutoSaveStoresAHeldWeightOnceUntilItFallsBelowTheTolerance()
+        FirstStart()
+        Konfigurace.setKonf("AutoSave", "A")
+        Konfigurace.setKonf("AutoTol", "10")
+        Konfigurace.setKonf("AOdchylka", "0,5")
+        Konfigurace.setKonf("STSec", "2")
+        Dim v As New vazeni(3)
+        Dim t0 As New Date(2026, 3, 5, 7, 4, 0)
+        Dim stored = Function(weight As Double, seconds As Integer) As String
+                         v.Zpracuj("ST,GS," & weight.ToString("+0000.00", Globalization.CultureInfo.InvariantCulture) & ",kg", t0.AddSeconds(seconds))
+                         Return Query("select count(*) from vazeni")
+                     End Function
+        Assert.Equal("0", stored(20, 0))
+        Assert.Equal("0", stored(20.3, 1))  ' a change within the deviation keeps the delay
+        Assert.Equal("1", stored(20.4, 2))
+        Assert.Equal("1", stored(20.4, 5))
+        Assert.Equal("1", stored(25, 9))    ' not again while the weight stays on
+        Assert.Equal("1", stored(3, 10))    ' below the tolerance: the next one may come
+        Assert.Equal("1", stored(20, 11))
+        Assert.Equal("1", stored(21, 12))   ' a larger change starts the delay again
+        Assert.Equal("1", stored(21, 13))
+        Assert.Equal("2", stored(21, 14))
+        v.Dispose()
     End Sub
 
 End Class
