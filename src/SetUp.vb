@@ -135,7 +135,7 @@ Public Class SetUp
 
         If ret Then
             ' Closes the form only after every setting was stored.
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

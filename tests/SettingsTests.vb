@@ -29,6 +29,7 @@ Public Class SettingsTests
             main.VáhyToolStripMenuItem.PerformClick()
             Dim second = CType(main.Panel1.Controls(0), vazeni)
             Assert.NotSame(first, second)
+            Assert.True(main.Enabled)
             Assert.False(first.Timer1.Enabled)
             Assert.True(WaitFor(Function() second.lblStav.Text = "Stabilní"))
             main.Close()
