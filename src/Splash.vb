@@ -4,7 +4,7 @@ Public Class Splash
         ' The path is relative, so it resolves against the current working directory.
         If Not System.IO.File.Exists("Data/database.mdb") Then
             MsgBox("Databáze nebyla nalezena! Kontaktujte servis.", MsgBoxStyle.Critical, "Chyba")
-            Application.Exit()
+            End
         End If
     End Sub
 End Class

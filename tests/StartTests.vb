@@ -22,14 +22,17 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub SplashWithoutDatabaseTellsAndEnds()
+    Public Sub WithoutDatabaseTheSplashTellsAndTheProgramEnds()
         FirstStart()
         File.Delete("Data/database.mdb")
-        Using d As New Dialogs()
-            Dim s As New Splash
-            s.Show()
-            Assert.Equal({"Databáze nebyla nalezena! Kontaktujte servis."}, d.Messages)
-            Assert.True(s.IsDisposed)
+        ' The program ends its process: it runs as a process of its own, its message box closed by xdotool.
+        Using program As Process = Process.Start(New ProcessStartInfo("mono", "ScaleDORLEVIA.exe") With {.UseShellExecute = False})
+            Assert.NotEqual("", Run("timeout", "60 xdotool search --sync --onlyvisible --name ^Chyba$"))
+            For attempt As Integer = 1 To 20
+                Run("xdotool", "key Return")
+                If program.WaitForExit(1000) Then Exit For
+            Next
+            Assert.True(program.HasExited)
         End Using
     End Sub
 
@@ -70,6 +73,8 @@ Public Class StartTests
             Assert.True(f.IsDisposed)
             Assert.Equal("Opravdu ukončit aplikaci ?", d.Messages.Last())
         End Using
+        ' Application.Exit left a quit in this thread's queue: it would end the dialogs of later tests.
+        Application.DoEvents()
     End Sub
 
     <Fact>

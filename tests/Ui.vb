@@ -89,21 +89,8 @@ Friend Module Ui
                End Sub
     End Function
 
-    Private windowingStarted As Boolean = False
-
     ''' <summary>A fresh database from the shipped schema and no licence: a first start.</summary>
     Public Sub FirstStart()
-        ' Mono's WinForms posts the quit of Application.Exit to the thread that started it. Started
-        ' on a thread of its own, the exit that a test causes ends no dialog of a later test.
-        If Not windowingStarted Then
-            Dim starter As New Thread(Sub()
-                                          Dim f As New Form
-                                          f.CreateControl()
-                                      End Sub)
-            starter.Start()
-            starter.Join()
-            windowingStarted = True
-        End If
         Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
         File.Delete("Data/database.mdb")
         File.Delete("licence.cry")

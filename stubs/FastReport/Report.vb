@@ -80,7 +80,9 @@ Public Class Report
                                    text = editor.Text
                                    File.WriteAllText(FileName, text)
                                End Sub
-        frm.Controls.AddRange(New Control() {editor, fields, save})
+        Dim close As New Button With {.Name = "btnClose", .Text = "Close", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.Cancel}
+        frm.CancelButton = close
+        frm.Controls.AddRange(New Control() {editor, fields, save, close})
         frm.ShowDialog()
         frm.Dispose()
     End Sub
