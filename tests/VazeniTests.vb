@@ -13,6 +13,11 @@ Public Class VazeniTests
             Assert.Empty(d.Messages)
         End Using
         Assert.Equal("COM3: 12.5|12.5|", Query("select vahy, hmotnost, pozn from vazeni"))
+        Dim h As New historie
+        h.Show()
+        h.Button6.PerformClick()
+        Assert.Equal({"12.5"}, h.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text))
+        h.Close()
     End Sub
 
     <Fact>
