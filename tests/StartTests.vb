@@ -83,13 +83,13 @@ Public Class StartTests
         Dim shown As String() = Nothing
         Using d As New Dialogs(Sub(f)
                                    Dim a = CType(f, AboutBox1)
-                                   shown = {a.Text, a.LabelProductName.Text, a.LabelVersion.Text}
+                                   shown = {a.Text, a.LabelProductName.Text, a.LabelVersion.Text, a.LabelCompanyName.Text}
                                    a.OKButton.PerformClick()
                                End Sub)
             Dim about As New AboutBox1
             Assert.Equal(DialogResult.OK, about.ShowDialog())
         End Using
-        Assert.Equal({"O aplikaci ScaleDORLEVIA", "ScaleDORLEVIA", "Verze 1.0.0.0"}, shown)
+        Assert.Equal({"O aplikaci ScaleDORLEVIA", "ScaleDORLEVIA", "Verze 1.0.0.0", ""}, shown)
     End Sub
 
 End Class
