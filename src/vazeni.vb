@@ -53,8 +53,9 @@ Public Class vazeni
     ''' <summary>
     ''' One reply of the indicator: the weight is its first signed decimal number, and it is stable
     ''' when the line starts with "ST". Then the auto-save rule: a weight of at least autoTol that
-    ''' stayed within odchylka of one value for stSec seconds is stored once, and the next auto-save
-    ''' waits until the weight has fallen below autoTol.
+    ''' stayed stable and within odchylka of one value for stSec seconds is stored once (an unstable
+    ''' reading restarts the delay, as a change beyond odchylka does), and the next auto-save waits
+    ''' until the weight has fallen below autoTol.
     ''' </summary>
     Friend Sub Zpracuj(ByVal radek As String, ByVal cas As Date)
         Dim m As Match = Regex.Match(radek, "[+-]?\d+(\.\d+)?")
@@ -71,13 +72,15 @@ Public Class vazeni
             drzenoOd = Nothing
             Exit Sub
         End If
-        If Not drzenoOd.HasValue OrElse Math.Abs(vaha - drzenaVaha) > odchylka Then
+        If Not drzenoOd.HasValue OrElse Not stabilni OrElse Math.Abs(vaha - drzenaVaha) > odchylka Then
             drzenaVaha = vaha
             drzenoOd = cas
         End If
         If Not ulozeno AndAlso (cas - drzenoOd.Value).TotalSeconds >= stSec AndAlso (stabilni OrElse Not onlyStable) Then
             ulozeno = Ulozit()
         End If
+        ' The delay starts again at the next stable reading.
+        If Not stabilni Then drzenoOd = Nothing
     End Sub
 
     ''' <summary>

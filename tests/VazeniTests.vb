@@ -54,6 +54,16 @@ Public Class VazeniTests
         Assert.Equal("1", stored(21, 12))   ' a larger change starts the delay again
         Assert.Equal("1", stored(21, 13))
         Assert.Equal("2", stored(21, 14))
+        ' unstable readings do not count toward the delay: it starts at the next stable one
+        Assert.Equal("2", stored(3, 15))
+        v.Zpracuj("US,GS,+0030.00,kg", t0.AddSeconds(16))
+        v.Zpracuj("US,GS,+0030.00,kg", t0.AddSeconds(19))
+        Assert.Equal("2", stored(30, 20))
+        Assert.Equal("2", stored(30, 21))
+        v.Zpracuj("US,GS,+0030.10,kg", t0.AddSeconds(22))
+        Assert.Equal("2", stored(30, 23))
+        Assert.Equal("2", stored(30, 24))
+        Assert.Equal("3", stored(30, 25))
         v.Dispose()
     End Sub
 
