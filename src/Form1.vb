@@ -125,9 +125,9 @@ Public Class Form1
         Else
 
             If Me.Panel1.Controls.Count > 0 Then
-                For i As Integer = Panel1.Controls.Count - 1 To 0
+                For i As Integer = Panel1.Controls.Count - 1 To 0 Step -1
 
-                    Me.Panel1.Controls.RemoveAt(i)
+                    Me.Panel1.Controls(i).Dispose()
                 Next
             End If
 

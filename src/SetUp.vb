@@ -18,9 +18,9 @@ Public Class SetUp
         cADRESA.Text = Konfigurace.getKonf("adresa").Trim
 
         ' The protocol is stored as its list position, so reordering or inserting sProto items
-        ' changes the meaning of saved values. An empty, non-numeric or out-of-range value (valid
-        ' range 0 to 11) throws here.
-        sProto.SelectedIndex = CInt(Konfigurace.getKonf("sProto").Trim)
+        ' changes the meaning of saved values. A missing or empty value selects the first
+        ' protocol; an out-of-range value (valid range 0 to 11) throws here.
+        sProto.SelectedIndex = CInt(Val(Konfigurace.getKonf("sProto")))
         sAutoSave.Checked = (Konfigurace.getKonf("AutoSave").Trim = "A")
         expV.Checked = (Konfigurace.getKonf("expV").Trim = "A")
 
@@ -69,8 +69,8 @@ Public Class SetUp
             defPrinter.Items.Add(System.Drawing.Printing.PrinterSettings.InstalledPrinters(i))
         Next
         ' If the stored printer is not installed, the first printer is selected. With no printers
-        ' installed, the list is empty and index 0 is out of range.
-        defPrinter.SelectedIndex = inds
+        ' installed, the list stays empty and nothing is selected.
+        If defPrinter.Items.Count > 0 Then defPrinter.SelectedIndex = inds
     End Sub
 
     Private Sub SetUp_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -144,15 +144,16 @@ Public Class SetUp
                   MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Smazat") = MsgBoxResult.Yes Then
             ' Removes every row from vazeni. There is no filter.
             Dim query As String = "delete from vazeni"
+            Dim db_connection As New OleDbConnection(database.ConnStr)
             Try
-                Dim db_connection As New OleDbConnection(database.ConnStr)
                 Dim db_command = New OleDbCommand(query, db_connection)
                 db_connection.Open()
                 Dim db_rowsAffected As Integer = db_command.ExecuteNonQuery
+            Catch ex As Exception
+                MsgBox(ex.Message & vbCr & vbCr & ex.StackTrace, MsgBoxStyle.Critical, "Chyba")
+            Finally
                 db_connection.Close()
                 db_connection.Dispose()
-            Catch ex As Exception
-                MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
             End Try
         End If
     End Sub
@@ -175,7 +176,8 @@ Public Class SetUp
                 Try
                     frp.Load(Form1.FullPath & "\frx\stitek.frx")
                 Catch ex As Exception
-
+                    ' Shown by the outer handler; the designer is not opened on a report it could not load.
+                    Throw
                 End Try
             Else
                 ' When the file is missing, setting FileName makes the designer save a new report
@@ -224,7 +226,7 @@ Public Class SetUp
 
                     frp.Load(Form1.FullPath & "\frx\sumarni.frx")
                 Catch ex As Exception
-
+                    Throw
                 End Try
             Else
                 frp.FileName = Form1.FullPath & "\frx\sumarni.frx"

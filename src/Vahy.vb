@@ -13,12 +13,12 @@ Public Class Vahy
         Dim MyDataReader As OleDb.OleDbDataReader
         Try
             myConnection.Open()
+            ListView1.BeginUpdate()
             Try
                 MyDataReader = myCommand.ExecuteReader()
                 ' The list is rebuilt from scratch on every load, so reloading after each edit
                 ' never duplicates rows.
                 ListView1.Items().Clear()
-                ListView1.BeginUpdate()
                 Dim t As String()
                 Do While MyDataReader.Read = True
                     t = New String(3) {}
@@ -30,12 +30,14 @@ Public Class Vahy
                     t(3) = CStr(MyDataReader.GetInt32(3))
                     ListView1.Items().Add(New ListViewItem(t))
                 Loop
-                ListView1.EndUpdate()
 
                 MyDataReader.Close()
 
             Catch ex As Exception
                 MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
+            Finally
+                ' The list is drawn again after a read error too, with the rows read before it.
+                ListView1.EndUpdate()
             End Try
             ' The inner catch swallows read errors, so the connection is still closed when reading
             ' fails.
@@ -100,17 +102,18 @@ Public Class Vahy
 
                 ' OLE DB binds parameters by position; the "?" name is not used for matching.
                 SqlCmd = "delete from vahy where id=?"
+                Dim myConnection As New OleDb.OleDbConnection(database.ConnStr)
                 Try
-                    Dim myConnection As New OleDb.OleDbConnection(database.ConnStr)
                     Dim myCommand As New OleDb.OleDbCommand(SqlCmd, myConnection)
                     myCommand.Parameters.AddWithValue("?", CInt(dbid))
                     myConnection.Open()
                     Dim myrows As Integer = myCommand.ExecuteNonQuery()
-                    myConnection.Close()
-                    myConnection.Dispose()
 
                 Catch ex As Exception
                     MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
+                Finally
+                    myConnection.Close()
+                    myConnection.Dispose()
                 End Try
 
                 ' The list reloads even when the delete failed.

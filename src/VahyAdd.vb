@@ -66,8 +66,8 @@ Public Class VahyAdd
             Else
                 strSQL = "update vahy set popis=?,  comport=?, typp=? where id=?"
             End If
+            Dim conn As New OleDbConnection(database.ConnStr)
             Try
-                Dim conn As New OleDbConnection(database.ConnStr)
                 Dim com As New OleDbCommand(strSQL, conn)
                 ' OleDb binds ? placeholders by position, not by name, so parameters must be added
                 ' in the order they appear in strSQL, with id last for update.
@@ -80,10 +80,13 @@ Public Class VahyAdd
                 End If
                 conn.Open()
                 Dim rowsAffected As Integer = com.ExecuteNonQuery()
-                conn.Close()
-                conn.Dispose()
             Catch exp As Exception
                 MsgBox(exp.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
+                ' Not saved: the dialog stays open.
+                Exit Sub
+            Finally
+                conn.Close()
+                conn.Dispose()
             End Try
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Else

@@ -150,10 +150,10 @@ Public Class historie
                 MyCsv = MyCsv & """" & ListView1.Items(index).SubItems(3).Text & """;"
                 If Konfigurace.getKonf("expV").Trim = "A" Then
                     ' Line breaks become commas (weights) or spaces (note) so each record stays on
-                    ' one CSV line.
-                    MyCsv = MyCsv & """" & ListView1.Items(index).SubItems(2).Text.Replace(vbCrLf, ",").Replace(vbCr, ",") & """;"
+                    ' one CSV line; quotes inside a field are doubled.
+                    MyCsv = MyCsv & """" & ListView1.Items(index).SubItems(2).Text.Replace(vbCrLf, ",").Replace(vbCr, ",").Replace("""", """""") & """;"
                 End If
-                MyCsv = MyCsv & """" & ListView1.Items(index).SubItems(4).Text.Replace(vbCrLf, " ").Replace(vbCr, " ") & """"
+                MyCsv = MyCsv & """" & ListView1.Items(index).SubItems(4).Text.Replace(vbCrLf, " ").Replace(vbCr, " ").Replace(vbLf, " ").Replace("""", """""") & """"
                 MyCsv = MyCsv & vbCrLf
                 SumItems = SumItems + CDbl(ListView1.Items(index).SubItems(3).Text)
             Next index
@@ -182,18 +182,19 @@ Public Class historie
                     ' OLE DB binds ? parameters by position, not by name, so pozn must be added
                     ' before id.
                     Dim command As String = "update vazeni set pozn=? where id=?"
+                    Dim conn As OleDbConnection = New OleDbConnection(database.ConnStr)
                     Try
-                        Dim conn As OleDbConnection = New OleDbConnection(database.ConnStr)
                         Dim cmd As OleDbCommand = New OleDbCommand(command, conn)
                         ' Apostrophes are stripped from the note before it is stored.
                         cmd.Parameters.AddWithValue("@pozn", poznText.Replace("'", ""))
                         cmd.Parameters.AddWithValue("@id", odbId)
                         conn.Open()
                         Dim i As Integer = cmd.ExecuteNonQuery()
-                        conn.Close()
-                        conn.Dispose()
                     Catch ex As Exception
                         MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, 16, "Chyba")
+                    Finally
+                        conn.Close()
+                        conn.Dispose()
                     End Try
                     ' Reloads even if the update failed, so the list shows what is actually
                     ' stored.
@@ -223,17 +224,18 @@ Public Class historie
                 If tridlg.ShowDialog = Windows.Forms.DialogResult.OK Then
                     poznText = tridlg.getPoznText
                     Dim command As String = "update vazeni set pozn=? where id=?"
+                    Dim conn As OleDbConnection = New OleDbConnection(database.ConnStr)
                     Try
-                        Dim conn As OleDbConnection = New OleDbConnection(database.ConnStr)
                         Dim cmd As OleDbCommand = New OleDbCommand(command, conn)
                         cmd.Parameters.AddWithValue("@pozn", poznText.Replace("'", ""))
                         cmd.Parameters.AddWithValue("@id", odbId)
                         conn.Open()
                         Dim i As Integer = cmd.ExecuteNonQuery()
-                        conn.Close()
-                        conn.Dispose()
                     Catch ex As Exception
                         MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, 16, "Chyba")
+                    Finally
+                        conn.Close()
+                        conn.Dispose()
                     End Try
                     Call loaddata()
                 End If

@@ -83,8 +83,8 @@ Drawing2D.LinearGradientMode.BackwardDiagonal)
                     MyCsv &= """" & Rd.GetDouble(3).ToString & """;"
                     If (Konfigurace.getKonf("expV").Trim = "A") Then
                         ' Line breaks in the note become commas so each weighing stays on one CSV
-                        ' line.
-                        MyCsv &= """" & Rd.GetString(2).Replace(vbCrLf, ",").Replace(vbCr, ",") & """"
+                        ' line; quotes inside it are doubled.
+                        MyCsv &= """" & Rd.GetString(2).Replace(vbCrLf, ",").Replace(vbCr, ",").Replace("""", """""") & """"
                     End If
                     MyCsv &= vbCrLf
                     cSoucet += Rd.GetDouble(3)
@@ -96,7 +96,7 @@ Drawing2D.LinearGradientMode.BackwardDiagonal)
                 MyText &= "Tištěno dne: " & Now.ToString & vbCrLf & vbCrLf
                 'CSV
                 MyCsv &= """Celkem"";"
-                MyCsv &= """" & cSoucet.ToString.PadLeft(8) & """;""" & vbCrLf
+                MyCsv &= """" & cSoucet.ToString & """;" & vbCrLf
                 Rd.Close()
                 RichTextBox1.Text = MyText
             Catch ex As Exception
@@ -224,6 +224,7 @@ Drawing2D.LinearGradientMode.BackwardDiagonal)
         Else
             ev.HasMorePages = False
         End If
+        myFont.Dispose()
 
     End Sub
 End Class

@@ -5,6 +5,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub SavedSettingsComeBackAndTheWeighingControlMovesToTheNewPort()
         FirstStart()
+        Query("delete from konfigurace where nazev = 'sProto'")
         Konfigurace.setKonf("ComPort", "3")
         Using d As New Dialogs(Sub(f)
                                    Dim s = CType(f, SetUp)

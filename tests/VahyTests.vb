@@ -57,6 +57,12 @@ Public Class VahyTests
             v.ListView1.Items(1).Selected = True
             v.Button3.PerformClick()
             Assert.Equal({"Můstek|7|2"}, Rows(v))
+
+            ' A row that cannot be read is reported, and the rows read before it are still drawn.
+            Query("insert into vahy (popis, comport, typp) values (NULL, 1, 0)")
+            d.Then(Sub(f) f.Close())
+            v.Button2.PerformClick()
+            Assert.NotEqual(0, v.ListView1.Items(0).Bounds.Height)
         End Using
         v.Close()
     End Sub
