@@ -58,7 +58,7 @@ Public Class VahyTests
             v.Button3.PerformClick()
             Assert.Equal({"Můstek|7|2"}, Rows(v))
 
-            ' A row that cannot be read is reported, and the rows read before it are still drawn.
+            ' After a row that cannot be read, the rows read before it are still drawn.
             Query("insert into vahy (popis, comport, typp) values (NULL, 1, 0)")
             d.Then(Sub(f) f.Close())
             v.Button2.PerformClick()
