@@ -7,8 +7,8 @@ Public Class SetUp
     Private Sub SetUp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         For i As Integer = 0 To cPocet.Items.Count - 1
-            ' There is no exit on match, and an unmatched stored port leaves cPocet unselected.
-            ' Saving then writes an empty ComPort.
+            ' There is no exit on match, and an unmatched stored port leaves cPocet unselected;
+            ' saving then keeps the stored ComPort.
             If cPocet.Items(i).ToString = Konfigurace.getKonf("ComPort").Trim Then
                 cPocet.SelectedIndex = i
             End If
@@ -117,7 +117,7 @@ Public Class SetUp
         End If
         ' Uses And rather than AndAlso, so every key is written even after one fails. ret is True
         ' only if all writes succeed. On any failure the form stays open with no message.
-        Dim ret As Boolean = Konfigurace.setKonf("ComPort", cPocet.Text) And _
+        Dim ret As Boolean = Konfigurace.setKonf("ComPort", IIf(cPocet.SelectedIndex < 0, Konfigurace.getKonf("ComPort"), cPocet.Text)) And _
                             Konfigurace.setKonf("firma", cFIRMA.Text) And _
                             Konfigurace.setKonf("adresa", cADRESA.Text) And _
                             Konfigurace.setKonf("pOrder", pOrder.SelectedIndex) And _
@@ -197,6 +197,8 @@ Public Class SetUp
             End Try
 
             ObjOleDbConnection.Close()
+            frp.Dispose()
+            ds.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Chyba")
         End Try
@@ -243,6 +245,8 @@ Public Class SetUp
             End Try
 
             ObjOleDbConnection.Close()
+            frp.Dispose()
+            ds.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Chyba")
         End Try

@@ -18,6 +18,7 @@ Public Class PrintSettings
 End Class
 
 Public Class Report
+    Inherits System.ComponentModel.Component
     Public FileName As String = ""
     Public ReadOnly PrintSettings As New PrintSettings
     Private ReadOnly sources As New Dictionary(Of String, DataSourceBase)(StringComparer.OrdinalIgnoreCase)
