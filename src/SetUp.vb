@@ -117,7 +117,7 @@ Public Class SetUp
         End If
         ' Uses And rather than AndAlso, so every key is written even after one fails. ret is True
         ' only if all writes succeed. On any failure the form stays open with no message.
-        Dim ret As Boolean = Konfigurace.setKonf("ComPort", IIf(cPocet.SelectedIndex < 0, Konfigurace.getKonf("ComPort"), cPocet.Text)) And _
+        Dim ret As Boolean = Konfigurace.setKonf("ComPort", If(cPocet.SelectedIndex < 0, Konfigurace.getKonf("ComPort"), cPocet.Text)) And _
                             Konfigurace.setKonf("firma", cFIRMA.Text) And _
                             Konfigurace.setKonf("adresa", cADRESA.Text) And _
                             Konfigurace.setKonf("pOrder", pOrder.SelectedIndex) And _
