@@ -124,6 +124,7 @@ Public Class vazeni
                 frp.PrintSettings.ShowDialog = False
                 frp.PrintSettings.Printer = Konfigurace.getKonf("defPrinter")
                 frp.Print()
+                frp.Dispose()
             End If
             If Konfigurace.getKonf("QRun").Trim = "A" Then
                 Dim semafor As New SerialPort("COM" & Konfigurace.getKonf("QPort").Trim)
@@ -140,6 +141,7 @@ Public Class vazeni
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Chyba")
         End Try
+        ds.Dispose()
         Return True
     End Function
 
