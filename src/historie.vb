@@ -65,12 +65,12 @@ Public Class historie
                 End With
                 dbRst.Close()
             Catch ex As Exception
-                MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, 16, "Chyba")
+                MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
             End Try
             conn.Close()
             conn.Dispose()
         Catch ex As Exception
-            MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, 16, "Chyba")
+            MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
         End Try
     End Sub
 
@@ -191,7 +191,7 @@ Public Class historie
                         conn.Open()
                         Dim i As Integer = cmd.ExecuteNonQuery()
                     Catch ex As Exception
-                        MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, 16, "Chyba")
+                        MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
                     Finally
                         conn.Close()
                         conn.Dispose()
@@ -201,7 +201,7 @@ Public Class historie
                     Call loaddata()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, 16, "Chyba")
+                MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
             End Try
         End If
     End Sub
@@ -232,7 +232,7 @@ Public Class historie
                         conn.Open()
                         Dim i As Integer = cmd.ExecuteNonQuery()
                     Catch ex As Exception
-                        MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, 16, "Chyba")
+                        MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
                     Finally
                         conn.Close()
                         conn.Dispose()
@@ -240,7 +240,7 @@ Public Class historie
                     Call loaddata()
                 End If
             Catch ex As Exception
-                MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, 16, "Chyba")
+                MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
             End Try
         End If
     End Sub
