@@ -2,10 +2,10 @@ Imports System.Data.OleDb
 Public Class historie
     Private MyText As String = ""
     Private MyCsv As String = ""
-    Private Sub prehled_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub historie_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
-    Private Sub prehled_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
+    Private Sub historie_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         Dim myBrush As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(Me.ClientRectangle, Color.FromArgb(80, Color.Teal), Color.FromArgb(40, Color.PowderBlue), Drawing2D.LinearGradientMode.BackwardDiagonal)
         e.Graphics.FillRectangle(myBrush, Me.ClientRectangle)
         myBrush.Dispose()
