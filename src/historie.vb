@@ -18,20 +18,20 @@ Public Class historie
         Dim conn As OleDbConnection = New OleDbConnection(database.ConnStr)
         ' Builds the lower bound as unpadded text, e.g. month 3, day 5 at 7:04 gives "-3-5
         ' 7:4:00". Seconds are fixed at 00 so the whole start minute is included.
-        Dim dodata() As String = {CStr(dOD.Value.Year), "-", CStr(dOD.Value.Month), "-", CStr(dOD.Value.Day), " ", CStr(hOD.Value), ":", CStr(miOD.Value), ":00"}
-        Dim dodatadtOd As String = ""
-        ' The bound 9 must match the 10 parts of dodata; a part added to the array is dropped
+        Dim odCasti() As String = {CStr(dOD.Value.Year), "-", CStr(dOD.Value.Month), "-", CStr(dOD.Value.Day), " ", CStr(hOD.Value), ":", CStr(miOD.Value), ":00"}
+        Dim datumOd As String = ""
+        ' The bound 9 must match the 10 parts of odCasti; a part added to the array is dropped
         ' unless the loop grows too.
         For index = 0 To 9
-            dodatadtOd = dodatadtOd & dodata(index)
+            datumOd = datumOd & odCasti(index)
         Next index
 
         ' Seconds are fixed at 59 so that, with the <= test, records anywhere in the end minute
         ' are included.
-        Dim dodata2() As String = {CStr(dDO.Value.Year), "-", CStr(dDO.Value.Month), "-", CStr(dDO.Value.Day), " ", CStr(hDO.Value), ":", CStr(miDO.Value), ":59"}
-        Dim dodatadtOdD As String = ""
+        Dim doCasti() As String = {CStr(dDO.Value.Year), "-", CStr(dDO.Value.Month), "-", CStr(dDO.Value.Day), " ", CStr(hDO.Value), ":", CStr(miDO.Value), ":59"}
+        Dim datumDo As String = ""
         For index = 0 To 9
-            dodatadtOdD = dodatadtOdD & dodata2(index)
+            datumDo = datumDo & doCasti(index)
         Next index
 
         Dim dOrder As String = " desc"
@@ -43,24 +43,24 @@ Public Class historie
         End If
         ' Both bounds are inlined as #-delimited literals built only from the picker and numeric
         ' controls.
-        Dim command As OleDbCommand = New OleDbCommand("Select * FROM vazeni where dt>=#" & dodatadtOd & "# and dt<=#" & dodatadtOdD & "# order by dt" & dOrder, conn)
+        Dim command As OleDbCommand = New OleDbCommand("Select * FROM vazeni where dt>=#" & datumOd & "# and dt<=#" & datumDo & "# order by dt" & dOrder, conn)
         Try
             conn.Open()
             Try
                 Dim dbRst As OleDbDataReader = command.ExecuteReader()
-                Dim listí As New ArrayList()
+                Dim polozky As New ArrayList()
                 Do While dbRst.Read
                     ' Assumes column order id, dt, weights, total, note. GetValue lets a null note
                     ' become an empty string, while the other getters throw on null. Subitem
                     ' indices 0 to 4 are relied on by both exports and the note editing.
-                    listí.Add(New ListViewItem(New String() {dbRst.GetInt32(0).ToString, dbRst.GetDateTime(1).ToString, dbRst.GetString(2), dbRst.GetDouble(3).ToString, dbRst.GetValue(4).ToString}))
+                    polozky.Add(New ListViewItem(New String() {dbRst.GetInt32(0).ToString, dbRst.GetDateTime(1).ToString, dbRst.GetString(2), dbRst.GetDouble(3).ToString, dbRst.GetValue(4).ToString}))
                 Loop
                 With ListView1
                     ' The list is cleared only after every row was read, so a read error leaves
                     ' the previous list shown.
                     .Items.Clear()
                     .BeginUpdate()
-                    .Items.AddRange(listí.ToArray(GetType(ListViewItem)))
+                    .Items.AddRange(polozky.ToArray(GetType(ListViewItem)))
                     .EndUpdate()
                 End With
                 dbRst.Close()
@@ -176,9 +176,9 @@ Public Class historie
             Try
                 odbId = CInt(ListView1.SelectedItems(0).SubItems(0).Text)
                 poznText = ListView1.SelectedItems(0).SubItems(4).Text
-                Dim tridlg = New poznEdit(poznText, "", "", "")
-                If tridlg.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    poznText = tridlg.getPoznText
+                Dim poznDlg = New poznEdit(poznText, "", "", "")
+                If poznDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    poznText = poznDlg.getPoznText
                     ' OLE DB binds ? parameters by position, not by name, so pozn must be added
                     ' before id.
                     Dim command As String = "update vazeni set pozn=? where id=?"
@@ -220,9 +220,9 @@ Public Class historie
             Try
                 odbId = CInt(ListView1.SelectedItems(0).SubItems(0).Text)
                 poznText = ListView1.SelectedItems(0).SubItems(4).Text
-                Dim tridlg = New poznEdit(poznText, "", "", "")
-                If tridlg.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    poznText = tridlg.getPoznText
+                Dim poznDlg = New poznEdit(poznText, "", "", "")
+                If poznDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    poznText = poznDlg.getPoznText
                     Dim command As String = "update vazeni set pozn=? where id=?"
                     Dim conn As OleDbConnection = New OleDbConnection(database.ConnStr)
                     Try
