@@ -44,7 +44,7 @@ Public Class Form1
         If Konfigurace.ComVaha = 0 Then
             MsgBox("Nastavte port indkátoru", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Chyba")
         Else
-            Dim ctlVaha As ScaleDORLEVIA.vazeni = New vazeni(CInt(Konfigurace.ComVaha))
+            Dim ctlVaha As ScaleDORLEVIA.vazeni = New vazeni(Konfigurace.ComVaha)
             ctlVaha.Top = 0
             ctlVaha.Left = 0
             ctlVaha.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
@@ -132,7 +132,7 @@ Public Class Form1
             End If
 
 
-            Dim ctlVaha As ScaleDORLEVIA.vazeni = New vazeni(CInt(Konfigurace.ComVaha))
+            Dim ctlVaha As ScaleDORLEVIA.vazeni = New vazeni(Konfigurace.ComVaha)
             ctlVaha.Top = 0
             ctlVaha.Left = 0
             ctlVaha.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right

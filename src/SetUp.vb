@@ -148,7 +148,7 @@ Public Class SetUp
             Try
                 Dim db_command = New OleDbCommand(query, db_connection)
                 db_connection.Open()
-                Dim db_rowsAffected As Integer = db_command.ExecuteNonQuery
+                db_command.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox(ex.Message & vbCr & vbCr & ex.StackTrace, MsgBoxStyle.Critical, "Chyba")
             Finally

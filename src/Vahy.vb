@@ -18,17 +18,17 @@ Public Class Vahy
                 MyDataReader = myCommand.ExecuteReader()
                 ' The list is rebuilt from scratch on every load, so reloading after each edit
                 ' never duplicates rows.
-                ListView1.Items().Clear()
+                ListView1.Items.Clear()
                 Dim t As String()
                 Do While MyDataReader.Read = True
                     t = New String(3) {}
                     ' Columns are read by position, so the vahy table must keep id, description,
                     ' port and protocol in this order, with id, port and protocol as integers.
                     t(0) = CStr(MyDataReader.GetInt32(0))
-                    t(1) = CStr(MyDataReader.GetString(1))
+                    t(1) = MyDataReader.GetString(1)
                     t(2) = CStr(MyDataReader.GetInt32(2))
                     t(3) = CStr(MyDataReader.GetInt32(3))
-                    ListView1.Items().Add(New ListViewItem(t))
+                    ListView1.Items.Add(New ListViewItem(t))
                 Loop
 
                 MyDataReader.Close()
@@ -55,8 +55,7 @@ Public Class Vahy
         Dim colorStart As Color = System.Drawing.Color.FromArgb(80, Color.Teal)
         Dim colorEnd As Color = System.Drawing.Color.FromArgb(40, Color.PowderBlue)
 
-        brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(Me.ClientRectangle.Left, Me.ClientRectangle.Top, _
-                                                                               Me.ClientRectangle.Width, Me.ClientRectangle.Height), _
+        brush = New System.Drawing.Drawing2D.LinearGradientBrush(Me.ClientRectangle, _
                                                                                 colorStart, colorEnd, System.Drawing.Drawing2D.LinearGradientMode.BackwardDiagonal)
 
         e.Graphics.FillRectangle(brush, Me.ClientRectangle)
@@ -79,11 +78,9 @@ Public Class Vahy
 
 
             Dim id As Integer
-            Dim idd As String
             ' Column 0 holds the id under a zero-width header and serves as the row key for edit
             ' and delete.
-            idd = ListView1.Items(ListView1.SelectedItems(0).Index).SubItems(0).Text
-            id = CInt(idd)
+            id = CInt(ListView1.Items(ListView1.SelectedItems(0).Index).SubItems(0).Text)
             oForm = New VahyAdd(id)
             oForm.ShowDialog()
             oForm.Dispose()
@@ -107,7 +104,7 @@ Public Class Vahy
                     Dim myCommand As New OleDb.OleDbCommand(SqlCmd, myConnection)
                     myCommand.Parameters.AddWithValue("?", CInt(dbid))
                     myConnection.Open()
-                    Dim myrows As Integer = myCommand.ExecuteNonQuery()
+                    myCommand.ExecuteNonQuery()
 
                 Catch ex As Exception
                     MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
@@ -133,11 +130,9 @@ Public Class Vahy
 
         If ListView1.SelectedItems.Count > 0 Then
             Dim id As Integer
-            Dim idd As String
             Dim oForm As VahyAdd
 
-            idd = ListView1.Items(ListView1.SelectedItems(0).Index).SubItems(0).Text
-            id = CInt(idd)
+            id = CInt(ListView1.Items(ListView1.SelectedItems(0).Index).SubItems(0).Text)
             oForm = New VahyAdd(id)
             oForm.ShowDialog()
             oForm.Dispose()

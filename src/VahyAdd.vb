@@ -79,7 +79,7 @@ Public Class VahyAdd
                     com.Parameters.AddWithValue("@id", CInt(puvID.Text))
                 End If
                 conn.Open()
-                Dim rowsAffected As Integer = com.ExecuteNonQuery()
+                com.ExecuteNonQuery()
             Catch exp As Exception
                 MsgBox(exp.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
                 ' Not saved: the dialog stays open.

@@ -189,7 +189,7 @@ Public Class historie
                         cmd.Parameters.AddWithValue("@pozn", poznText.Replace("'", ""))
                         cmd.Parameters.AddWithValue("@id", odbId)
                         conn.Open()
-                        Dim i As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
                     Finally
@@ -230,7 +230,7 @@ Public Class historie
                         cmd.Parameters.AddWithValue("@pozn", poznText.Replace("'", ""))
                         cmd.Parameters.AddWithValue("@id", odbId)
                         conn.Open()
-                        Dim i As Integer = cmd.ExecuteNonQuery()
+                        cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.Message & vbCr & vbCr & Environment.StackTrace, MsgBoxStyle.Critical, "Chyba")
                     Finally
