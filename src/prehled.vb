@@ -191,7 +191,7 @@ Drawing2D.LinearGradientMode.BackwardDiagonal)
 
         Dim myFont As New Font("Courier New", 8, System.Drawing.FontStyle.Bold)
 
-        Dim charsFitted As Integer = 0
+        Dim heightUsed As Integer = 0
         xPos = 0
         yPos = 0
         Dim myLine As String = Nothing
@@ -207,11 +207,11 @@ Drawing2D.LinearGradientMode.BackwardDiagonal)
             ev.Graphics.DrawString(myLine, myFont, Brushes.Black, _
              xPos, ySpacing, New StringFormat)
 
-            charsFitted = CInt(charsFitted + myFont.GetHeight(ev.Graphics))
+            heightUsed = CInt(heightUsed + myFont.GetHeight(ev.Graphics))
             lineCounter = lineCounter + 1
-            ' Stop the page when one more line would pass the margin height. charsFitted adds each
+            ' Stop the page when one more line would pass the margin height. heightUsed adds each
             ' line's height rounded to a whole number.
-            If ev.MarginBounds.Height < (charsFitted + myFont.GetHeight(ev.Graphics)) Then
+            If ev.MarginBounds.Height < (heightUsed + myFont.GetHeight(ev.Graphics)) Then
                 Exit Do
             End If
         Loop
